@@ -11,6 +11,7 @@ Public Class IxviNexToDo
 
     Public CharPosition As Integer
     Dim ToolTipText As New ToolTip()
+    Dim Textbox As RichTextBox '//The last focused box, set in WhoIsFocused
 
     ''' <summary>
     ''' Anything other than txtDate counts as 1, so an index stays within FormatLength's two slots.
@@ -61,6 +62,38 @@ Public Class IxviNexToDo
         Me.Dispose()
         Application.Exit()
         End '//Important, may need to remember
+    End Sub
+
+    ''' <summary>
+    ''' Writes the page's two boxes as rich text into the Data folder that Load makes, one file a
+    ''' box, named from the page number and the box.
+    ''' </summary>
+    Private Sub SavePage(ByVal PageNumber As Integer)
+        Dim Box As RichTextBox
+        For Each Box In New RichTextBox() {txtDate, txtToDo}
+            Box.SaveFile(IO.Path.Combine("C:\Program Files\IxviNex To-Do List\Data", "Page" & PageNumber & Box.Name & ".rtf"), RichTextBoxStreamType.RichText)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Reads back what SavePage wrote. A page that was never saved leaves both boxes empty.
+    ''' </summary>
+    Private Sub LoadPage(ByVal PageNumber As Integer)
+        Dim Box As RichTextBox
+        Dim PageFile As String
+        For Each Box In New RichTextBox() {txtDate, txtToDo}
+            PageFile = IO.Path.Combine("C:\Program Files\IxviNex To-Do List\Data", "Page" & PageNumber & Box.Name & ".rtf")
+            Box.Clear()
+            If IO.File.Exists(PageFile) Then
+                Box.LoadFile(PageFile, RichTextBoxStreamType.RichText)
+                ' Under Mono the closing \par that SaveFile writes comes back as one more line. It
+                ' is dropped, so a page does not grow by a line at each start.
+                If Box.Text.EndsWith(vbLf) Then
+                    Box.Select(Box.TextLength - 1, 1)
+                    Box.SelectedText = ""
+                End If
+            End If
+        Next
     End Sub
 
     Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
