@@ -8,12 +8,11 @@ Public Class JobTests
     Sub StartOpensMainFormMakesDataFoldersAndLoadsPageOne()
         MoveToNewFolder()
         Dim App As New ToDo_List.My.MyApplication()
-        Dim Main As ToDo_List.IxviNexToDo = Nothing
         Dim Seen As Boolean = False
         Dim Ticker As New Timer() With {.Interval = 100}
         AddHandler Ticker.Tick, Sub()
                                     Ticker.Stop()
-                                    Main = App.OpenForms.OfType(Of ToDo_List.IxviNexToDo)().Last()
+                                    Dim Main As ToDo_List.IxviNexToDo = App.OpenForms.OfType(Of ToDo_List.IxviNexToDo)().Last()
                                     Seen = Main.Visible AndAlso Directory.Exists(DataFolder) AndAlso Main.txtDate.Text = "" AndAlso Main.txtToDo.Text = ""
                                     Main.Dispose()
                                 End Sub
