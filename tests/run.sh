@@ -8,7 +8,8 @@ if ! dpkg -s mono-devel xvfb xauth >/dev/null 2>&1; then
     DEBIAN_FRONTEND=noninteractive apt-get install -y -qq mono-devel xvfb xauth >/dev/null
 fi
 dotnet build tests/ToDoList.Tests.vbproj -nologo -v q
-runner="$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
+packages="$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')"
+runner="${packages%/}/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
 mkdir -p run && cd run
 status=0
 timeout 1200 xvfb-run -a mono "$runner" ../tests/bin/Debug/net48/ToDoList.Tests.exe -parallel none -noshadow -xml results.xml || status=$?
