@@ -13,5 +13,5 @@ runner="${packages%/}/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
 mkdir -p run && cd run
 status=0
 timeout 1200 xvfb-run -a mono "$runner" ../tests/bin/Debug/net48/ToDoList.Tests.exe -parallel none -noshadow -xml results.xml || status=$?
-sed -n 's/.*<assembly [^>]* passed="\([0-9]*\)" failed="\([0-9]*\)".*/\1 passed, \2 failed/p' results.xml
+sed -n 's/.*<assembly [^>]* passed="\([0-9]*\)" failed="\([0-9]*\)".*/\1 passed, \2 failed/p' results.xml | tee totals.txt
 exit $status
