@@ -427,6 +427,7 @@ Public Class IxviNexToDo
                 Next
             Else
                 ActiveTxtBox.Undo()
+                e.SuppressKeyPress = True '//The box would repeat the step on this key press
             End If
             PreserveFormatting(ActiveTxtBox)
         ElseIf e.KeyCode = Keys.Y AndAlso e.Modifiers = Keys.Control Then
@@ -439,6 +440,7 @@ Public Class IxviNexToDo
                 Next
             Else
                 ActiveTxtBox.Redo()
+                e.SuppressKeyPress = True '//The box would repeat the step on this key press
             End If
             PreserveFormatting(ActiveTxtBox)
         End If
@@ -602,10 +604,10 @@ Public Class IxviNexToDo
             If cmbColors.Text = Nothing Then '//Did NOT select from the combo box
                 Exit Sub
             Else
-                Textbox.SelectionColor = Color
-                ' Only a real click on the combo refocuses the box. Programmatic changes from
-                ' PreserveFormatting leave focus where it is.
+                ' Only a real click on the combo colours the text and refocuses the box.
+                ' Programmatic changes from PreserveFormatting leave the text and focus as they are.
                 If ColorMouseClick = True Then
+                    Textbox.SelectionColor = Color
                     Textbox.Focus()
                     Textbox.SelectionStart = CharPosition
                 End If

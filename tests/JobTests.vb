@@ -162,6 +162,10 @@ Public Class JobTests
             Assert.Equal("", Box.Text)
             Press(Box, Keys.Control Or Keys.Y)
             Assert.Equal("milk", Box.Text)
+            Clipboard.SetText(" eggs")
+            Box.Paste()
+            PressWithCtrl(Box, Keys.Z)
+            Assert.Equal("milk", Box.Text)
         End Using
     End Sub
 

@@ -40,7 +40,8 @@ Public Class RuleTests
             Box.SelectionFont = New Font(FontFamily.GenericMonospace, 10)
             Press(Box, Keys.Left)
             Assert.Equal({0, 0}, {Form.cmbColors.SelectedIndex, Form.cmbFont.SelectedIndex})
-            For Index As Integer = 0 To Form.cmbColors.Items.Count - 1
+            Assert.Equal(Color.Teal.ToArgb(), Box.SelectionColor.ToArgb())
+            For Index As Integer = Form.cmbColors.Items.Count - 1 To 0 Step -1
                 Box.Select(0, 1)
                 Pick(Form.cmbColors, Index)
                 Box.Select(0, 1)

@@ -57,6 +57,21 @@ Friend Module Ui
     End Sub
 
     ''' <summary>
+    ''' Presses Ctrl and the key the whole way the keyboard does: the box's KeyDown, then the box's
+    ''' own handling of the key unless KeyDown suppressed it. Ctrl is held in Mono's keyboard state.
+    ''' </summary>
+    Sub PressWithCtrl(ByVal Box As RichTextBox, ByVal Key As Keys)
+        Dim Keyboard As Object = GetType(Control).Assembly.GetType("System.Windows.Forms.XplatUIX11").GetField("Keyboard", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
+        Dim KeyStates As Byte() = Keyboard.GetType().GetField("key_state_table", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Keyboard)
+        KeyStates(Keys.ControlKey) = &H80
+        Try
+            Raise(Box, "WndProc", Message.Create(Box.Handle, &H100, New IntPtr(Key), IntPtr.Zero))
+        Finally
+            KeyStates(Keys.ControlKey) = 0
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' Picks an item of a combo with the mouse: a click, then the choice.
     ''' </summary>
     Sub Pick(ByVal Combo As ComboBox, ByVal Index As Integer)
