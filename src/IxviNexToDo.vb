@@ -127,11 +127,11 @@ Public Class IxviNexToDo
     Private Sub BoldText(ByVal TxtBox As RichTextBox, Optional ByVal KeyboardShortcut As Boolean = False) '//TxtBox determines whether it's txtDate or txtToDo
         'Purpose: This code is for the formatting buttons (bold, italics, underline, and strikeout) in order to affect the first selected letter
         Dim i, Counter, Start, TxtNum As Integer
-        Dim WasBold As Boolean
+        Dim MakeBold As Boolean
         Start = TxtBox.SelectionStart '//This marks the beginning of what is already selected
         Counter = Start + TxtBox.SelectionLength '//This marks the end of what is already selected
         TxtNum = GetTextBoxNumber(TxtBox) '//This is important in determining which form of undo/redo we should do and how many times to undo/redo
-        WasBold = False '//Not necessary
+        MakeBold = False '//Not necessary
 
         FormatLength(TxtNum) = TxtBox.SelectionLength
 
@@ -144,13 +144,13 @@ Public Class IxviNexToDo
                 TxtBox.SelectionStart = i '//Get the cursor at the first character of the selection
                 TxtBox.SelectionLength = 1 '//Temporary set the selectionlength so we check EVERY character's formatting
                 If (i = Start) Then '//This checks if the first letter is bold
-                    ' Despite its name, WasBold = True means the first character was not bold, so
-                    ' the whole selection gets bold. The first character decides for all. Example:
+                    ' MakeBold = True means the first character was not bold, so the whole
+                    ' selection gets bold. The first character decides for all. Example:
                     ' with "aBc" and "a" plain, all three become bold. With "Abc" and "A" bold,
                     ' all three lose bold.
-                    If TxtBox.SelectionFont.Bold = False Then WasBold = True
+                    If TxtBox.SelectionFont.Bold = False Then MakeBold = True
                 End If
-                If WasBold = True Then '//The first letter was NOT bold
+                If MakeBold = True Then '//The first letter was NOT bold
                     TxtBox.SelectionFont = New Font(TxtBox.SelectionFont, TxtBox.SelectionFont.Style Or FontStyle.Bold)
 
                 Else '//The first letter was bold
@@ -161,7 +161,7 @@ Public Class IxviNexToDo
             ' With no selection, this sets the style for text typed next at the caret.
             If TxtBox.SelectionFont.Bold = False Then
                 TxtBox.SelectionFont = New Font(TxtBox.SelectionFont, TxtBox.SelectionFont.Style Or FontStyle.Bold)
-                WasBold = True
+                MakeBold = True
             Else
                 TxtBox.SelectionFont = New Font(TxtBox.SelectionFont, TxtBox.SelectionFont.Style And (Not FontStyle.Bold))
             End If
@@ -169,7 +169,7 @@ Public Class IxviNexToDo
 
         ' Blue on the button means the style is now on. PreserveFormatting keeps the same
         ' convention.
-        If WasBold = True Then
+        If MakeBold = True Then
             cmdBold.ForeColor = Color.Blue '//We changed it to bold
         Else
             cmdBold.ForeColor = BtnDefaultColor '//We removed all boldness
@@ -189,11 +189,11 @@ Public Class IxviNexToDo
     Private Sub ItalicizeText(ByVal TxtBox As RichTextBox, Optional ByVal KeyboardShortcut As Boolean = False) '//TxtBox determines whether it's txtDate or txtToDo
         'Purpose: This code is for the formatting buttons (bold, italics, underline, and strikeout) in order to affect the first selected letter
         Dim i, Counter, Start, TxtNum As Integer
-        Dim WasItalic As Boolean
+        Dim MakeItalic As Boolean
         Start = TxtBox.SelectionStart '//This marks the beginning of what is already selected
         Counter = Start + TxtBox.SelectionLength '//This marks the end of what is already selected
         TxtNum = GetTextBoxNumber(TxtBox)
-        WasItalic = False '//Not necessary
+        MakeItalic = False '//Not necessary
 
         FormatLength(TxtNum) = TxtBox.SelectionLength
 
@@ -202,11 +202,11 @@ Public Class IxviNexToDo
                 TxtBox.SelectionStart = i '//Get the cursor at the first character of the selection
                 TxtBox.SelectionLength = 1 '//Temporary set the selectionlength so we check EVERY character's formatting
                 If (i = Start) Then '//This checks if the first letter is italic
-                    If TxtBox.SelectionFont.Italic = False Then WasItalic = True
+                    If TxtBox.SelectionFont.Italic = False Then MakeItalic = True
                 End If
                 ' Same rule as BoldText: the first character's italic state decides the result for
                 ' the whole selection.
-                If WasItalic = True Then '//We want ALL letters to be italicized or NONE at all
+                If MakeItalic = True Then '//We want ALL letters to be italicized or NONE at all
                     TxtBox.SelectionFont = New Font(TxtBox.SelectionFont, TxtBox.SelectionFont.Style Or FontStyle.Italic)
                 Else
                     TxtBox.SelectionFont = New Font(TxtBox.SelectionFont, TxtBox.SelectionFont.Style And (Not FontStyle.Italic))
@@ -215,13 +215,13 @@ Public Class IxviNexToDo
         Else '//There is no selection
             If TxtBox.SelectionFont.Italic = False Then
                 TxtBox.SelectionFont = New Font(TxtBox.SelectionFont, TxtBox.SelectionFont.Style Or FontStyle.Italic)
-                WasItalic = True
+                MakeItalic = True
             Else
                 TxtBox.SelectionFont = New Font(TxtBox.SelectionFont, TxtBox.SelectionFont.Style And (Not FontStyle.Italic))
             End If
         End If
 
-        If WasItalic = True Then
+        If MakeItalic = True Then
             cmdItalics.ForeColor = Color.Blue '//We changed it to italic
         Else
             cmdItalics.ForeColor = BtnDefaultColor '//We changed it to non-italic
@@ -237,11 +237,11 @@ Public Class IxviNexToDo
     Private Sub UnderlineText(ByVal TxtBox As RichTextBox, Optional ByVal KeyboardShortcut As Boolean = False) '//TxtBox determines whether it's txtDate or txtToDo
         'Purpose: This code is for the formatting buttons (bold, italics, underline, and strikeout) in order to affect the first selected letter
         Dim i, Counter, Start, TxtNum As Integer
-        Dim WasUnderline As Boolean
+        Dim MakeUnderline As Boolean
         Start = TxtBox.SelectionStart '//This marks the beginning of what is already selected
         Counter = Start + TxtBox.SelectionLength '//This marks the end of what is already selected
         TxtNum = GetTextBoxNumber(TxtBox)
-        WasUnderline = False '//Not necessary
+        MakeUnderline = False '//Not necessary
 
         FormatLength(TxtNum) = TxtBox.SelectionLength
 
@@ -250,10 +250,10 @@ Public Class IxviNexToDo
                 TxtBox.SelectionStart = i '//Get the cursor at the first character of the selection
                 TxtBox.SelectionLength = 1 '//Temporary set the selectionlength so we check EVERY character's formatting
                 If (i = Start) Then '//This checks if the first letter is underlined
-                    If TxtBox.SelectionFont.Underline = False Then WasUnderline = True
+                    If TxtBox.SelectionFont.Underline = False Then MakeUnderline = True
                 End If
                 ' Same rule as BoldText, for underline.
-                If WasUnderline = True Then
+                If MakeUnderline = True Then
                     TxtBox.SelectionFont = New Font(TxtBox.SelectionFont, TxtBox.SelectionFont.Style Or FontStyle.Underline)
                 Else
                     TxtBox.SelectionFont = New Font(TxtBox.SelectionFont, TxtBox.SelectionFont.Style And (Not FontStyle.Underline))
@@ -262,13 +262,13 @@ Public Class IxviNexToDo
         Else '//There is no selection
             If TxtBox.SelectionFont.Underline = False Then
                 TxtBox.SelectionFont = New Font(TxtBox.SelectionFont, TxtBox.SelectionFont.Style Or FontStyle.Underline)
-                WasUnderline = True
+                MakeUnderline = True
             Else
                 TxtBox.SelectionFont = New Font(TxtBox.SelectionFont, TxtBox.SelectionFont.Style And (Not FontStyle.Underline))
             End If
         End If
 
-        If WasUnderline = True Then
+        If MakeUnderline = True Then
             cmdUnderline.ForeColor = Color.Blue '//We changed it to underline
         Else
             cmdUnderline.ForeColor = BtnDefaultColor '//We changed it to non-underline
@@ -284,11 +284,11 @@ Public Class IxviNexToDo
     Private Sub StrikeoutText(ByVal TxtBox As RichTextBox, Optional ByVal KeyboardShortcut As Boolean = False) '//TxtBox determines whether it's txtDate or txtToDo
         'Purpose: This code is for the formatting buttons (bold, italics, underline, and strikeout) in order to affect the first selected letter
         Dim i, Counter, Start, TxtNum As Integer
-        Dim WasStrikeout As Boolean
+        Dim MakeStrikeout As Boolean
         Start = TxtBox.SelectionStart '//This marks the beginning of what is already selected
         Counter = Start + TxtBox.SelectionLength '//This marks the end of what is already selected
         TxtNum = GetTextBoxNumber(TxtBox)
-        WasStrikeout = False '//Not necessary
+        MakeStrikeout = False '//Not necessary
 
         FormatLength(TxtNum) = TxtBox.SelectionLength
 
@@ -297,10 +297,10 @@ Public Class IxviNexToDo
                 TxtBox.SelectionStart = i '//Get the cursor at the first character of the selection
                 TxtBox.SelectionLength = 1 '//Temporary set the selectionlength so we check EVERY character's formatting
                 If (i = Start) Then '//This checks if the first letter is struck out
-                    If TxtBox.SelectionFont.Strikeout = False Then WasStrikeout = True
+                    If TxtBox.SelectionFont.Strikeout = False Then MakeStrikeout = True
                 End If
                 ' Same rule as BoldText, for strikeout.
-                If WasStrikeout = True Then
+                If MakeStrikeout = True Then
                     TxtBox.SelectionFont = New Font(TxtBox.SelectionFont, TxtBox.SelectionFont.Style Or FontStyle.Strikeout)
                 Else
                     TxtBox.SelectionFont = New Font(TxtBox.SelectionFont, TxtBox.SelectionFont.Style And (Not FontStyle.Strikeout))
@@ -309,13 +309,13 @@ Public Class IxviNexToDo
         Else '//There is no selection
             If TxtBox.SelectionFont.Strikeout = False Then
                 TxtBox.SelectionFont = New Font(TxtBox.SelectionFont, TxtBox.SelectionFont.Style Or FontStyle.Strikeout)
-                WasStrikeout = True
+                MakeStrikeout = True
             Else
                 TxtBox.SelectionFont = New Font(TxtBox.SelectionFont, TxtBox.SelectionFont.Style And (Not FontStyle.Strikeout))
             End If
         End If
 
-        If WasStrikeout = True Then
+        If MakeStrikeout = True Then
             cmdStrikeout.ForeColor = Color.Blue '//We changed it to strikeout
         Else
             cmdStrikeout.ForeColor = BtnDefaultColor '//We changed it to non-strikeout
