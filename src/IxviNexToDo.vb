@@ -126,10 +126,10 @@ Public Class IxviNexToDo
 #Region "Textbox Formatting"
     Private Sub BoldText(ByVal TxtBox As RichTextBox, Optional ByVal KeyboardShortcut As Boolean = False) '//TxtBox determines whether it's txtDate or txtToDo
         'Purpose: This code is for the formatting buttons (bold, italics, underline, and strikeout) in order to affect the first selected letter
-        Dim i, Counter, Start, TxtNum As Integer
+        Dim i, Finish, Start, TxtNum As Integer
         Dim MakeBold As Boolean
         Start = TxtBox.SelectionStart '//This marks the beginning of what is already selected
-        Counter = Start + TxtBox.SelectionLength '//This marks the end of what is already selected
+        Finish = Start + TxtBox.SelectionLength '//This marks the end of what is already selected
         TxtNum = GetTextBoxNumber(TxtBox) '//This is important in determining which form of undo/redo we should do and how many times to undo/redo
         MakeBold = False '//Not necessary
 
@@ -140,7 +140,7 @@ Public Class IxviNexToDo
             ' single font. Setting it on a mixed range would give every character the first one's
             ' family and size. This way each character keeps its own font and only the bold bit
             ' changes.
-            For i = Start To Counter - 1 Step 1 '//This loop is used to make all the selected text the right format
+            For i = Start To Finish - 1 Step 1 '//This loop is used to make all the selected text the right format
                 TxtBox.SelectionStart = i '//Get the cursor at the first character of the selection
                 TxtBox.SelectionLength = 1 '//Temporary set the selectionlength so we check EVERY character's formatting
                 If (i = Start) Then '//This checks if the first letter is bold
@@ -177,7 +177,7 @@ Public Class IxviNexToDo
 
         ' Put back the selection that the per-character loop moved.
         TxtBox.SelectionStart = Start '//Fix original starting point
-        TxtBox.SelectionLength = Counter - Start '//Fix original selectionlength
+        TxtBox.SelectionLength = Finish - Start '//Fix original selectionlength
         ' For a button click, focus went to the button first. Focus returns to the box and the
         ' caret goes back to the position saved in SaveCharPosition. A keyboard shortcut never
         ' left the box, so this step is skipped.
@@ -188,17 +188,17 @@ Public Class IxviNexToDo
     End Sub
     Private Sub ItalicizeText(ByVal TxtBox As RichTextBox, Optional ByVal KeyboardShortcut As Boolean = False) '//TxtBox determines whether it's txtDate or txtToDo
         'Purpose: This code is for the formatting buttons (bold, italics, underline, and strikeout) in order to affect the first selected letter
-        Dim i, Counter, Start, TxtNum As Integer
+        Dim i, Finish, Start, TxtNum As Integer
         Dim MakeItalic As Boolean
         Start = TxtBox.SelectionStart '//This marks the beginning of what is already selected
-        Counter = Start + TxtBox.SelectionLength '//This marks the end of what is already selected
+        Finish = Start + TxtBox.SelectionLength '//This marks the end of what is already selected
         TxtNum = GetTextBoxNumber(TxtBox)
         MakeItalic = False '//Not necessary
 
         FormatLength(TxtNum) = TxtBox.SelectionLength
 
         If TxtBox.SelectedText <> Nothing Then '//There is a selection
-            For i = Start To Counter - 1 Step 1 '//This loop is used to make all the selected text italicized
+            For i = Start To Finish - 1 Step 1 '//This loop is used to make all the selected text italicized
                 TxtBox.SelectionStart = i '//Get the cursor at the first character of the selection
                 TxtBox.SelectionLength = 1 '//Temporary set the selectionlength so we check EVERY character's formatting
                 If (i = Start) Then '//This checks if the first letter is italic
@@ -228,7 +228,7 @@ Public Class IxviNexToDo
         End If
 
         TxtBox.SelectionStart = Start '//Fix original starting point
-        TxtBox.SelectionLength = Counter - Start '//Fix original selectionlength
+        TxtBox.SelectionLength = Finish - Start '//Fix original selectionlength
         If KeyboardShortcut = False Then
             TxtBox.Focus() '//Refocus the mouse
             TxtBox.SelectionStart = CharPosition '//Move the cursor to where it was before it got defocused
@@ -236,17 +236,17 @@ Public Class IxviNexToDo
     End Sub
     Private Sub UnderlineText(ByVal TxtBox As RichTextBox, Optional ByVal KeyboardShortcut As Boolean = False) '//TxtBox determines whether it's txtDate or txtToDo
         'Purpose: This code is for the formatting buttons (bold, italics, underline, and strikeout) in order to affect the first selected letter
-        Dim i, Counter, Start, TxtNum As Integer
+        Dim i, Finish, Start, TxtNum As Integer
         Dim MakeUnderline As Boolean
         Start = TxtBox.SelectionStart '//This marks the beginning of what is already selected
-        Counter = Start + TxtBox.SelectionLength '//This marks the end of what is already selected
+        Finish = Start + TxtBox.SelectionLength '//This marks the end of what is already selected
         TxtNum = GetTextBoxNumber(TxtBox)
         MakeUnderline = False '//Not necessary
 
         FormatLength(TxtNum) = TxtBox.SelectionLength
 
         If TxtBox.SelectedText <> Nothing Then '//There is a selection
-            For i = Start To Counter - 1 Step 1 '//This loop is used to make all the selected text underlined
+            For i = Start To Finish - 1 Step 1 '//This loop is used to make all the selected text underlined
                 TxtBox.SelectionStart = i '//Get the cursor at the first character of the selection
                 TxtBox.SelectionLength = 1 '//Temporary set the selectionlength so we check EVERY character's formatting
                 If (i = Start) Then '//This checks if the first letter is underlined
@@ -275,7 +275,7 @@ Public Class IxviNexToDo
         End If
 
         TxtBox.SelectionStart = Start '//Fix original starting point
-        TxtBox.SelectionLength = Counter - Start '//Fix original selectionlength
+        TxtBox.SelectionLength = Finish - Start '//Fix original selectionlength
         If KeyboardShortcut = False Then
             TxtBox.Focus() '//Refocus the mouse
             TxtBox.SelectionStart = CharPosition '//Move the cursor to where it was before it got defocused
@@ -283,17 +283,17 @@ Public Class IxviNexToDo
     End Sub
     Private Sub StrikeoutText(ByVal TxtBox As RichTextBox, Optional ByVal KeyboardShortcut As Boolean = False) '//TxtBox determines whether it's txtDate or txtToDo
         'Purpose: This code is for the formatting buttons (bold, italics, underline, and strikeout) in order to affect the first selected letter
-        Dim i, Counter, Start, TxtNum As Integer
+        Dim i, Finish, Start, TxtNum As Integer
         Dim MakeStrikeout As Boolean
         Start = TxtBox.SelectionStart '//This marks the beginning of what is already selected
-        Counter = Start + TxtBox.SelectionLength '//This marks the end of what is already selected
+        Finish = Start + TxtBox.SelectionLength '//This marks the end of what is already selected
         TxtNum = GetTextBoxNumber(TxtBox)
         MakeStrikeout = False '//Not necessary
 
         FormatLength(TxtNum) = TxtBox.SelectionLength
 
         If TxtBox.SelectedText <> Nothing Then '//There is a selection
-            For i = Start To Counter - 1 Step 1 '//This loop is used to strike out all the selected text
+            For i = Start To Finish - 1 Step 1 '//This loop is used to strike out all the selected text
                 TxtBox.SelectionStart = i '//Get the cursor at the first character of the selection
                 TxtBox.SelectionLength = 1 '//Temporary set the selectionlength so we check EVERY character's formatting
                 If (i = Start) Then '//This checks if the first letter is struck out
@@ -322,7 +322,7 @@ Public Class IxviNexToDo
         End If
 
         TxtBox.SelectionStart = Start '//Fix original starting point
-        TxtBox.SelectionLength = Counter - Start '//Fix original selectionlength
+        TxtBox.SelectionLength = Finish - Start '//Fix original selectionlength
         If KeyboardShortcut = False Then
             TxtBox.Focus() '//Refocus the mouse
             TxtBox.SelectionStart = CharPosition '//Move the cursor to where it was before it got defocused
@@ -623,7 +623,7 @@ Public Class IxviNexToDo
 
     Private Sub cmbFont_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbFont.SelectedIndexChanged
 
-        Dim i, Counter, Start, TxtNum As Integer
+        Dim i, Finish, Start, TxtNum As Integer
         Dim CurrentFontStyle As FontStyle
 
         If Textbox IsNot Nothing Then
@@ -636,14 +636,14 @@ Public Class IxviNexToDo
             If FontMouseClick = True Then '//Clicked on the fonts combo box and selected something
                 If Textbox.SelectedText <> Nothing Then
                     Start = Textbox.SelectionStart '//This marks the beginning of what is already selected
-                    Counter = Start + Textbox.SelectionLength '//This marks the end of what is already selected
+                    Finish = Start + Textbox.SelectionLength '//This marks the end of what is already selected
                     TxtNum = GetTextBoxNumber(Textbox)
                     FormatLength(TxtNum) = Textbox.SelectionLength
                     ' Per character so each keeps its own bold, italic and other styles. The
                     ' family changes and the size is set to 8.25 for every character, the same
                     ' size the designer gives txtToDo. Example: a bold 12-point "A" becomes bold
                     ' 8.25-point Verdana.
-                    For i = Start To Counter - 1 Step 1 '//This loop is used to change the font of all the selected text
+                    For i = Start To Finish - 1 Step 1 '//This loop is used to change the font of all the selected text
                         Textbox.SelectionStart = i '//Get the cursor at the first character of the selection
                         Textbox.SelectionLength = 1 '//Temporary set the selectionlength so we check EVERY character's formatting
                         CurrentFontStyle = Textbox.SelectionFont.Style
@@ -651,7 +651,7 @@ Public Class IxviNexToDo
                     Next
                     Textbox.Focus()
                     Textbox.SelectionStart = CharPosition
-                    Textbox.SelectionLength = Counter - Start
+                    Textbox.SelectionLength = Finish - Start
                 Else
                     Textbox.SelectionFont = New Font(cmbFont.Text, 8.25, Textbox.SelectionFont.Style)
                     Textbox.Focus()
