@@ -108,7 +108,6 @@ Public Class IxviNexToDo
     ''' box has had focus, hence the IsNot Nothing guards.
     ''' </summary>
     Private Sub WhoIsFocused(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDate.GotFocus, txtToDo.GotFocus
-        Textbox = New RichTextBox()
         Textbox = sender
     End Sub
 
@@ -118,9 +117,8 @@ Public Class IxviNexToDo
     ''' </summary>
     Private Sub SaveCharPosition(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDate.LostFocus, txtToDo.LostFocus
         'Purpose: Saves the position of the cursor right before it loses focus
-        Dim ClickedVariable As New RichTextBox()
-        ClickedVariable = sender
-        CharPosition = ClickedVariable.SelectionStart
+        Dim ActiveTxtBox As RichTextBox = sender
+        CharPosition = ActiveTxtBox.SelectionStart
     End Sub
 
 #Region "Textbox Formatting"
