@@ -459,25 +459,25 @@ Public Class IxviNexToDo
     ''' Nothing when a selection spans several fonts. The catch then clears every indicator instead
     ''' of showing one font's state.
     ''' </summary>
-    Private Sub PreserveFormatting(ByVal TextBox As RichTextBox)
+    Private Sub PreserveFormatting(ByVal TxtBox As RichTextBox)
 
         Try
-            If TextBox.SelectionFont.Bold Then
+            If TxtBox.SelectionFont.Bold Then
                 cmdBold.ForeColor = Color.Blue
             Else
                 cmdBold.ForeColor = BtnDefaultColor
             End If
-            If TextBox.SelectionFont.Italic Then
+            If TxtBox.SelectionFont.Italic Then
                 cmdItalics.ForeColor = Color.Blue
             Else
                 cmdItalics.ForeColor = BtnDefaultColor
             End If
-            If TextBox.SelectionFont.Underline Then
+            If TxtBox.SelectionFont.Underline Then
                 cmdUnderline.ForeColor = Color.Blue
             Else
                 cmdUnderline.ForeColor = BtnDefaultColor
             End If
-            If TextBox.SelectionFont.Strikeout Then
+            If TxtBox.SelectionFont.Strikeout Then
                 cmdStrikeout.ForeColor = Color.Blue
             Else
                 cmdStrikeout.ForeColor = BtnDefaultColor
@@ -485,13 +485,13 @@ Public Class IxviNexToDo
             ' Setting SelectedIndex below raises SelectedIndexChanged. With the click flag
             ' cleared, that handler does not refocus the box or move the caret.
             ColorMouseClick = False
-            cmbColors.SelectedIndex = DetermineIndex(TextBox.SelectionColor)
-            lblColor.BackColor = TextBox.SelectionColor
+            cmbColors.SelectedIndex = DetermineIndex(TxtBox.SelectionColor)
+            lblColor.BackColor = TxtBox.SelectionColor
             ' With FontMouseClick False, cmbFont_SelectedIndexChanged does not rewrite any text's
             ' font while the combo is being synced.
             FontMouseClick = False
-            cmbFont.SelectedIndex = DetermineFontIndex(TextBox.SelectionFont.FontFamily)
-            cmbFont.Text = TextBox.SelectionFont.FontFamily.Name
+            cmbFont.SelectedIndex = DetermineFontIndex(TxtBox.SelectionFont.FontFamily)
+            cmbFont.Text = TxtBox.SelectionFont.FontFamily.Name
         Catch
             cmdBold.ForeColor = BtnDefaultColor
             cmdItalics.ForeColor = BtnDefaultColor
