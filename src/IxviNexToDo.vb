@@ -378,17 +378,17 @@ Public Class IxviNexToDo
 
     Private Sub cmdExport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExport.Click
         Dim objExportDLG As New SaveFileDialog()
-        Dim flinput As IO.FileInfo
+        Dim flOutput As IO.FileInfo
 
         objExportDLG.Filter = "Rich Text Format|*.rtf|Plain Text|*.txt"
         objExportDLG.FilterIndex = 0
         objExportDLG.RestoreDirectory = True
 
         If objExportDLG.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-            flinput = New IO.FileInfo(objExportDLG.FileName)
+            flOutput = New IO.FileInfo(objExportDLG.FileName)
             ' Same case-sensitive rule as import: only ".txt" is written as plain text, and every
             ' other name is written as RTF. Write errors are not caught here.
-            If flinput.Extension = ".txt" Then
+            If flOutput.Extension = ".txt" Then
                 txtToDo.SaveFile(objExportDLG.FileName, RichTextBoxStreamType.PlainText)
             Else
                 txtToDo.SaveFile(objExportDLG.FileName, RichTextBoxStreamType.RichText)
