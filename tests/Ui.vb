@@ -109,7 +109,7 @@ Friend Module Ui
                                         Dialog.Close()
                                     ElseIf FileName IsNot Nothing Then
                                         FileName.Text = Path.GetFullPath(Answers(Captions.Count - 1))
-                                        CType(Dialog.AcceptButton, Button).PerformClick()
+                                        Dialog.AcceptButton.PerformClick()
                                     Else
                                         AllControls(Dialog).OfType(Of Button)().First(Function(Candidate) Candidate.Text.Replace("&", "") = Answers(Captions.Count - 1)).PerformClick()
                                     End If
